@@ -3,6 +3,52 @@ Module ModuleFiles
         ' Rounds to whole kilobytes, e.g. 2,048,000 bytes gives "2,000 KB".
         Return (siz / 1024).ToString("#,##0") & " KB"
     End Function
+    Public Class Exif情報
+        Public width As Integer
+        Public height As Integer
+        Public 撮影日 As String = ""
+        Public 経度 As String = ""
+        Public 緯度 As String = ""
+    End Class
+    ''' <summary>
+    ''' Size from the picture, 撮影日 from EXIF DateTimeOriginal, and 緯度/経度 in signed decimal
+    ''' degrees (south and west negative); a tag the file lacks stays "".
+    ''' </summary>
+    Public Function Get画像情報(path As String) As Exif情報
+        Dim ex As New Exif情報
+        Try
+            Using img As Image = Image.FromFile(path)
+                ex.width = img.Width
+                ex.height = img.Height
+                Dim ids = img.PropertyIdList
+                If ids.Contains(&H9003) Then
+                    Dim s = System.Text.Encoding.ASCII.GetString(img.GetPropertyItem(&H9003).Value).TrimEnd(ChrW(0))
+                    ex.撮影日 = DateTime.ParseExact(s, "yyyy:MM:dd HH:mm:ss", Nothing).ToString
+                End If
+                If ids.Contains(1) AndAlso ids.Contains(2) Then ex.緯度 = GPS度(img.GetPropertyItem(2), img.GetPropertyItem(1), "S")
+                If ids.Contains(3) AndAlso ids.Contains(4) Then ex.経度 = GPS度(img.GetPropertyItem(4), img.GetPropertyItem(3), "W")
+            End Using
+        Catch e As Exception
+        End Try
+        Return ex
+    End Function
+    Private Function GPS度(度分秒 As Imaging.PropertyItem, 方位 As Imaging.PropertyItem, 負方位 As String) As String
+        Dim d As Double = 0
+        For i = 0 To 2
+            d += BitConverter.ToUInt32(度分秒.Value, i * 8) / BitConverter.ToUInt32(度分秒.Value, i * 8 + 4) / 60 ^ i
+        Next
+        If Chr(方位.Value(0)) = 負方位 Then d = -d
+        Return d.ToString("0.######", Globalization.CultureInfo.InvariantCulture)
+    End Function
+    ''' <summary>
+    ''' Writes a 48×48 icon of the picture, making its folder first.
+    ''' </summary>
+    Public Sub アイコンファイル作成(img As Image, path As String)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+        Using bmp As New Bitmap(img, 48, 48), ico As Icon = Icon.FromHandle(bmp.GetHicon()), fs As New IO.FileStream(path, IO.FileMode.Create)
+            ico.Save(fs)
+        End Using
+    End Sub
     Public Class CFiles
         Private 画像フォルダ As String
         Private 初期選択ファイル As String

@@ -50,7 +50,7 @@ Public Class クリップボードコピー情報指定
         With Me.ComboBox_クリップ情報指定
             Dim beforeText = .Text
             .Items.Clear()
-            For Each str In 選択リスト
+            For Each str As String In 選択リスト
                 .Items.Add(str)
             Next
             ' Keeps the prior text across the reload, even when the new list lacks it.
