@@ -551,5 +551,31 @@ ByVal lpWindowName As String) As IntPtr
             Return s1
         End Function
     End Class
+    ''' <summary>
+    ''' Fills the items from a CRLF list, skipping blank lines such as the one after a trailing break.
+    ''' </summary>
+    Public Sub ComboListSet(combo As ComboBox, list As String)
+        With combo.Items
+            .Clear()
+            For Each item In Split(list, vbCrLf)
+                If item <> "" Then
+                    .Add(item)
+                End If
+            Next
+        End With
+    End Sub
+    ''' <summary>
+    ''' Edits text in Form_TextBox as a dialog and returns it. 説明, when given, follows the title.
+    ''' </summary>
+    Public Function InputTextList(title As String, text As String, 説明 As String) As String
+        Dim f As New Form_TextBox
+        f.Text = title
+        If 説明 <> "" Then f.Text &= " " & 説明
+        f.TextBox1.Text = text
+        f.ShowDialog()
+        Dim s As String = f.TextBox1.Text
+        f.Dispose()
+        Return s
+    End Function
 
 End Module

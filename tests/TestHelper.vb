@@ -7,6 +7,15 @@ Imports System.Reflection
 ''' message pumping, and raising a control's own events as a user's input would.
 ''' </summary>
 Module TestHelper
+    ''' <summary>
+    ''' Under Mono an exception in a message handler with no ThreadException handler ends in
+    ''' Application.Exit, which closes every open form. Windows closed by earlier tests can still get a
+    ''' mouse move when a dialog opens over them, so such exceptions are only written out.
+    ''' </summary>
+    Sub New()
+        AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine(e.Exception)
+    End Sub
+
     Public Function 画像フォルダ(ParamArray 名前() As String) As String
         Dim dir = Path.Combine(Path.GetTempPath(), "gaview_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)

@@ -160,4 +160,14 @@ Public Class ViewerTests
             Assert.Equal(fld.GetValue(a), fld.GetValue(b))
         Next
     End Sub
+
+    <Fact>
+    Public Sub 設定保存_読んでいない設定も次の起動へ残す()
+        GAview.My.MySettings.Default.Save()
+        Dim 保存先 = New DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).
+            GetFiles("user.config", SearchOption.AllDirectories).OrderBy(Function(fi) fi.LastWriteTime).Last.FullName
+        Dim xml = File.ReadAllText(保存先)
+        Assert.Contains("<value>yyyy-MM-dd 000</value>", xml)
+        Assert.Contains("<value>500</value>", xml)
+    End Sub
 End Class
