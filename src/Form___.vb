@@ -631,6 +631,7 @@ Public Class Form切取り
             PictureBox1.Size = sz
             Size = sz + New Size(Win枠幅 * 2, Win枠幅 * 2)
             PictureBox1.Image = Nothing
+            サイズ表示()
 
         End With
         Opacity = 0.5

@@ -208,4 +208,41 @@ Public Class SaveFormTests
         Assert.Empty(Application.OpenForms.OfType(Of Form_File名連番指示))
         Assert.True(GAview.My.MySettings.Default.file名補助)
     End Sub
+
+    <Fact>
+    Public Sub 画像表示と切取りから保存_切取った画像を書き_離すと閉じる()
+        GAview.My.MySettings.Default.保存拡張子 = ".png"
+        GAview.My.MySettings.Default.切取枠X = 124
+        GAview.My.MySettings.Default.切取枠Y = 84
+        Dim v = 表示(src)
+        v.CmdRtn("保存")
+        待つ()
+        Dim f = Application.OpenForms.OfType(Of Form画像保存).Single
+        Assert.Equal("a", f.TextBoxファイル名.Text)
+        f.TextBoxファイル名.Text = "全体"
+        f.Button保存.PerformClick()
+        待つ()
+        Using b = 読込("全体.png")
+            Assert.Equal(New Size(300, 200), b.Size)
+        End Using
+
+        v.CmdRtn("切取り")
+        待つ()
+        Dim c = Application.OpenForms.OfType(Of Form切取り).Single
+        キー(c, Keys.S)
+        f = Application.OpenForms.OfType(Of Form画像保存).Single
+        f.Button保存.PerformClick()
+        待つ()
+        Using b = 読込("a.png")
+            Assert.Equal(New Size(100, 60), b.Size)
+        End Using
+        Assert.Equal(0.5, c.Opacity, 2)
+        キー(c, Keys.S)
+        f = Application.OpenForms.OfType(Of Form画像保存).Single
+        発生(c.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.True(f.IsDisposed)
+        c.Close()
+        v.Close()
+        待つ()
+    End Sub
 End Class
