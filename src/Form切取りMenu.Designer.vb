@@ -107,7 +107,6 @@ Partial Class Form切取りMenu
         Me.Controls.Add(Me.説明)
         Me.Controls.Add(Me.終了)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
-        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "Form切取りMenu"

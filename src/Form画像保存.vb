@@ -1,5 +1,4 @@
 Imports System.Drawing.Imaging
-Imports System.IO
 Public Class Form画像保存
     Public 切抜きから呼ばれた As Boolean = False
     Public Form_切取り As Form切取り
@@ -18,7 +17,7 @@ Public Class Form画像保存
         FC = New Class_FolderCombo(ComboBoxフォルダ, Button親フォルダ)
         ' A folder that does not exist, such as the default "デスクトップ", starts at the desktop.
         Dim folder As String = My.Settings.保存フォルダ
-        If Not Directory.Exists(folder) Then
+        If Not IO.Directory.Exists(folder) Then
             folder = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         End If
         FC.SetPath(folder)
@@ -156,7 +155,7 @@ Public Class Form画像保存
     Private Sub 画像保存()
         Dim ext As String = ComboBox拡張子.Text
         Dim path As String = System.IO.Path.Combine(ComboBoxフォルダ.Text, TextBoxファイル名.Text & ext)
-        If CheckBox上書確認.Checked AndAlso File.Exists(path) Then
+        If CheckBox上書確認.Checked AndAlso IO.File.Exists(path) Then
             If MessageBox.Show(path & vbCrLf & "上書きしますか?", "上書確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Exit Sub
             End If

@@ -29,6 +29,7 @@ Public Class Form画像表示
         X1ボタンでClose = New X1ボタンでClose(Me)
         PictureBox1.AllowDrop = True
         ShowInTaskbar = SE.タスクバー
+        Panel1.BackColor = SE.枠色
         Location = If(SE.中心位置.IsEmpty, マウス位置のディスプレーの中心(Me), SE.中心位置) - New Size(Width \ 2, Height \ 2)
         If SE.背面化 Then 最背面化(Handle)
         スライドショー設定()
@@ -86,7 +87,6 @@ Public Class Form画像表示
         Location = 中心 - New Size(Width \ 2, Height \ 2)
         Formを画面内に収める(Me)
         SetPictureBoxImage(PictureBox1, img)
-        Panel1.BackColor = If(ActiveForm Is Me, My.Settings.アクティブ枠色, SE.枠色)
         If Fm画像情報isOpen Then Fm画像情報.Set情報(画像_path)
         If Fm切取り IsNot Nothing Then Fm切取り.Set実体倍率()
     End Sub
