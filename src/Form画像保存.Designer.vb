@@ -139,9 +139,9 @@ Partial Class Form画像保存
         '
         'RadioButton縮小枠
         '
-        Me.RadioButton縮小枠.AutoSize = True
         Me.RadioButton縮小枠.Location = New System.Drawing.Point(80, 97)
         Me.RadioButton縮小枠.Name = "RadioButton縮小枠"
+        Me.RadioButton縮小枠.Size = New System.Drawing.Size(56, 21)
         Me.RadioButton縮小枠.TabIndex = 8
         Me.RadioButton縮小枠.Text = "枠px"
         Me.RadioButton縮小枠.UseVisualStyleBackColor = True
@@ -158,9 +158,9 @@ Partial Class Form画像保存
         '
         'RadioButton縮小率
         '
-        Me.RadioButton縮小率.AutoSize = True
         Me.RadioButton縮小率.Location = New System.Drawing.Point(224, 97)
         Me.RadioButton縮小率.Name = "RadioButton縮小率"
+        Me.RadioButton縮小率.Size = New System.Drawing.Size(44, 21)
         Me.RadioButton縮小率.TabIndex = 10
         Me.RadioButton縮小率.Text = "率"
         Me.RadioButton縮小率.UseVisualStyleBackColor = True

@@ -28,7 +28,6 @@ Public Class Form画像表示
     Private Sub Form画像表示_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         X1ボタンでClose = New X1ボタンでClose(Me)
         PictureBox1.AllowDrop = True
-        ShowInTaskbar = SE.タスクバー
         Panel1.BackColor = SE.枠色
         Location = If(SE.中心位置.IsEmpty, マウス位置のディスプレーの中心(Me), SE.中心位置) - New Size(Width \ 2, Height \ 2)
         If SE.背面化 Then 最背面化(Handle)
@@ -93,16 +92,19 @@ Public Class Form画像表示
 
     ''' <summary>
     ''' A picture wider or taller than the 縮小 rates of the working area shrinks to fit both, but
-    ''' its shorter side stays at least 最低限辺長. Otherwise a picture inside 拡大対象率 of the area
-    ''' grows to fill it on its limiting side, at most 拡大限度 times.
+    ''' its shorter side stays at least 最低限辺長. Otherwise a picture whose window (the picture and
+    ''' 枠幅 on each side) fits inside 拡大対象率 of the area grows to fill it on its limiting side,
+    ''' at most 拡大限度 times.
     ''' </summary>
     Public Function 表示率計算(w As Integer, h As Integer, area As Rectangle) As Double
         If SE.縮小指示 AndAlso (w > area.Width * SE.縮小対象横幅率 / 100 OrElse h > area.Height * SE.縮小対象縦幅率 / 100) Then
             Dim r As Double = Math.Min(area.Width * SE.縮小対象横幅率 / 100 / w, area.Height * SE.縮小対象縦幅率 / 100 / h)
             Return Math.Max(r, Math.Min(1.0, My.Settings.最低限辺長 / Math.Min(w, h)))
         End If
-        If SE.拡大指示 AndAlso w <= area.Width * SE.拡大対象率 / 100 AndAlso h <= area.Height * SE.拡大対象率 / 100 Then
-            Return Math.Min(Math.Min(area.Width * SE.拡大対象率 / 100 / w, area.Height * SE.拡大対象率 / 100 / h), SE.拡大限度)
+        Dim 拡大w As Double = area.Width * SE.拡大対象率 / 100 - SE.枠幅 * 2
+        Dim 拡大h As Double = area.Height * SE.拡大対象率 / 100 - SE.枠幅 * 2
+        If SE.拡大指示 AndAlso w <= 拡大w AndAlso h <= 拡大h Then
+            Return Math.Min(Math.Min(拡大w / w, 拡大h / h), SE.拡大限度)
         End If
         Return 1.0
     End Function

@@ -91,6 +91,9 @@ Public Class SaveFormTests
         Dim f = 保存画面()
         Dim 見本 = Application.OpenForms.OfType(Of Form縮小見本).Single
         Assert.Equal(New Size(w, h), 見本.PictureBox1.Size)
+        ' Each value can be read and typed beside its radio button.
+        Assert.False(f.RadioButton縮小枠.Bounds.IntersectsWith(f.ComboBox縮小枠.Bounds))
+        Assert.False(f.RadioButton縮小率.Bounds.IntersectsWith(f.ComboBox縮小率.Bounds))
         f.Button保存.PerformClick()
         待つ()
         Assert.Empty(Application.OpenForms.OfType(Of Form縮小見本))
@@ -200,8 +203,11 @@ Public Class SaveFormTests
         Assert.False(GAview.My.MySettings.Default.file名補助)
         Assert.False(f.FormFile名入力補助_isOpen)
 
+        f.Location = New Point(500, 300)
         f.ButtonFile名連番.PerformClick()
         待つ()
+        h = Application.OpenForms.OfType(Of Form_File名連番指示).Single
+        Assert.Equal(New Point(f.Left, f.Top), New Point(h.Right, h.Top))
         Assert.True(GAview.My.MySettings.Default.file名補助)
         f.Close()
         待つ()

@@ -72,6 +72,24 @@ Module TestHelper
     End Function
 
     ''' <summary>
+    ''' Starts as My.Application does: its Startup event reads the arguments into the default viewer,
+    ''' which is then shown. 作成数 counts the viewer's windows as they are made.
+    ''' </summary>
+    Public Function 起動(ByRef 作成数 As Integer, ParamArray 引値() As String) As Form画像表示
+        待つ(300)
+        Dim app As New GAview.My.MyApplication
+        Dim e As New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(引値))
+        app.GetType.GetMethod("OnStartup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, {e})
+        Dim f = GAview.My.MyProject.Forms.Form画像表示
+        Dim n = 0
+        AddHandler f.HandleCreated, Sub() n += 1
+        f.Show()
+        待つ()
+        作成数 = n
+        Return f
+    End Function
+
+    ''' <summary>
     ''' Runs 操作 on the first open form of type T once a modal dialog has opened it.
     ''' </summary>
     Public Sub ダイアログ操作(Of T As Form)(操作 As Action(Of T))

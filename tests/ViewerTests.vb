@@ -6,13 +6,16 @@ Public Class ViewerTests
     <Fact>
     Public Sub 起動_引値の画像をその設定で表示する()
         Dim dir = 画像フォルダ("a.jpg")
-        Dim f = 表示(Path.Combine(dir, "a.jpg"), "/枠幅=5", "/中心位置=400,300", "/タスクバー=True")
+        Dim 作成数 As Integer
+        Dim f = 起動(作成数, Path.Combine(dir, "a.jpg"), "/枠幅=5", "/中心位置=400,300", "/タスクバー=False")
         Assert.Equal(Path.Combine(dir, "a.jpg"), f.画像_path)
         Assert.Equal(New Size(300, 200), f.PictureBox1.Size)
         Assert.NotNull(f.PictureBox1.Image)
         Assert.Equal(New Size(310, 210), f.ClientSize)
         Assert.Equal(New Point(400, 300), f.GetWindowの中心位置())
-        Assert.True(f.ShowInTaskbar)
+        Assert.False(f.ShowInTaskbar)
+        ' ShowInTaskbar changed after the window exists makes a second one and leaves the first on the screen.
+        Assert.Equal(1, 作成数)
         f.Close()
     End Sub
 
@@ -99,10 +102,12 @@ Public Class ViewerTests
         Assert.Equal(0.5, f.表示率計算(1000, 1000, area))
         Assert.Equal(0.8, f.表示率計算(2000, 500, area), 6)
         Assert.Equal(1.0, f.表示率計算(600, 300, area))
-        ' A picture inside the area grows to fill it on its limiting side, at most 拡大限度 times.
+        ' A picture inside the area grows until it and 枠幅 (8) on each side fill it on its limiting
+        ' side, at most 拡大限度 times.
         Assert.Equal(2.0, f.表示率計算(100, 100, area))
         f.SE.縮小指示 = False
-        Assert.Equal(1.25, f.表示率計算(800, 640, area))
+        Assert.Equal(1.225, f.表示率計算(800, 640, area), 6)
+        Assert.Equal(1.0, f.表示率計算(800, 790, area))
         f.SE.拡大指示 = False
         Assert.Equal(1.0, f.表示率計算(100, 100, area))
         f.Dispose()
