@@ -132,7 +132,6 @@ Public Class Form画像表示
                 End If
             Case "保存"
                 Dim f As New Form画像保存
-                f.処理対象画像path = 画像_path
                 f.処理対象image変更時(PictureBox1.Image, 画像_path)
                 f.Show()
             Case "情報"
