@@ -139,7 +139,7 @@ Module ModuleFiles
         End Sub
         Sub Delete(path As String)
             Dim file = IO.Path.GetFileName(path)
-            画像Files.Remove(file)
+            画像Files.Remove(If(画像Files.Contains(path), path, file))
         End Sub
         Function Next画像_path() As String
             Return 画像_path(1)
@@ -203,8 +203,8 @@ Module ModuleFiles
         Private Sub Read()
             Dim allF = IO.Directory.GetDirectories(Folder, "*", IO.SearchOption.AllDirectories)
             ' Mid is 1-based and the separator is skipped. For "C:\pic" (6 chars) this gives 8, so
-            ' "C:\pic\a\b" is stored as "a\b".
-            Dim LeftRem As Integer = Len(Folder) + 2   '// ２ は\とゼロ始まりの補正
+            ' "C:\pic\a\b" is stored as "a\b"; a drive root "C:\" counts without its separator.
+            Dim LeftRem As Integer = Len(Folder.TrimEnd("\"c, "/"c)) + 2   '// ２ は\とゼロ始まりの補正
             h.Clear()
             ' The top folder is stored as a full path, so IxToFolder returns it unchanged.
             h.Add(Folder)   'top directory

@@ -88,6 +88,7 @@ Partial Class FormSizeInput
         'n_height
         '
         resources.ApplyResources(Me.n_height, "n_height")
+        Me.n_height.InterceptArrowKeys = False
         Me.n_height.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.n_height.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.n_height.Name = "n_height"
@@ -96,6 +97,7 @@ Partial Class FormSizeInput
         'n_width
         '
         resources.ApplyResources(Me.n_width, "n_width")
+        Me.n_width.InterceptArrowKeys = False
         Me.n_width.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.n_width.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.n_width.Name = "n_width"

@@ -157,22 +157,22 @@ Public Class FormSizeInput
     Private Sub n_width_KeyDown(sender As Object, e As KeyEventArgs) Handles n_width.KeyDown
         Select Case e.KeyCode
             Case Keys.Left
-                n_width.Value -= 1
+                設定_n_width(n_width.Value - 1)
             Case Keys.Right
-                n_width.Value += 1
+                設定_n_width(n_width.Value + 1)
             Case Keys.Up
-                n_width.Value += 1
+                設定_n_width(n_width.Value + 1)
             Case Keys.Down
-                n_width.Value -= 1
+                設定_n_width(n_width.Value - 1)
         End Select
     End Sub
 
     Private Sub n_height_KeyDown(sender As Object, e As KeyEventArgs) Handles n_height.KeyDown
         Select Case e.KeyCode
             Case Keys.Up
-                n_height.Value += 1
+                設定n_height(n_height.Value + 1)
             Case Keys.Down
-                n_height.Value -= 1
+                設定n_height(n_height.Value - 1)
         End Select
     End Sub
 

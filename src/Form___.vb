@@ -59,7 +59,7 @@ Public Class Form切取り
 
     Private Function 基本location() As Point
         Dim p1 As Point = PointToClient(Location)
-        Return Form_画像表示.Location + Form_画像表示.PictureBox1.Location + p1
+        Return Form_画像表示.PointToScreen(Form_画像表示.PictureBox1.Location) + p1
     End Function
     ''' <summary>
     ''' Load reads these settings back, so the frame reopens at the same size.
@@ -376,7 +376,7 @@ Public Class Form切取り
             Else
                 If x < p1.X Then
                     周辺カーソル種類 = "←"
-                ElseIf x > p1.X + .Width Then
+                ElseIf x >= p1.X + .Width Then
                     周辺カーソル種類 = "→"
                 Else
                     周辺カーソル種類 = ""

@@ -182,13 +182,13 @@ Public Class Form表示設定
         画像の再表示()
     End Sub
     Private Sub CheckBoxスライドショー_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxスライドショー.CheckedChanged
-        If Not Me.CanSelect Then Exit Sub
         Dim f As Boolean = CheckBoxスライドショー.Checked
-        SE.スライドショー = f
         NumericUpDown分.Visible = f
         Label分.Visible = f
         NumericUpDown秒.Visible = f
         Label秒.Visible = f
+        If Not Me.CanSelect Then Exit Sub
+        SE.スライドショー = f
     End Sub
     Private Sub PictureBox_Help_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox_Help.Click
         Help("setting")

@@ -81,7 +81,7 @@ Public Class Form画像内座標取得
     End Sub
 
     Private Sub ListBox座標履歴_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox座標履歴.SelectedIndexChanged
-        Clipboard.SetText(ListBox座標履歴.SelectedItem)
+        If ListBox座標履歴.SelectedItem IsNot Nothing Then Clipboard.SetText(ListBox座標履歴.SelectedItem)
     End Sub
 
     Private Sub RadioButtonパーセント_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonパーセント.CheckedChanged
@@ -90,6 +90,7 @@ Public Class Form画像内座標取得
 
     Private Sub Buttonクリア_Click(sender As Object, e As EventArgs) Handles Buttonクリア.Click
         ListBox座標履歴.Items.Clear()
+        Label件数.Text = ListBox座標履歴.Items.Count
     End Sub
 
     Private Sub ComboBox書式_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox書式.SelectedIndexChanged

@@ -78,14 +78,11 @@ Module Module_Gif画像保存
             bmp.Palette = palette
             'ファイルに保存する
             Try
-                ' A failed save is not reported to the caller.
                 bmp.Save(filename, format)
-            Catch ex As Exception
-
+            Finally
+                dst.Dispose()
+                bmp.Dispose()
             End Try
-
-            dst.Dispose()
-            bmp.Dispose()
         End Sub
 
         Private Function 減色(ByRef c As Color) As Integer

@@ -28,7 +28,9 @@ ByVal lpWindowName As String) As IntPtr
     Declare Function AttachThreadInput Lib "user32.dll" (ByVal idAttach As Integer, ByVal idAttachTo As Integer, ByVal fAttach As Integer) As Boolean
     Public Function 解像倍率取得(m As Form) As Double
         ' 現在のDPIによるスケーリングファクターを取得
-        Return Graphics.FromHwnd(m.Handle).DpiX / 96.0F
+        Using g = Graphics.FromHwnd(m.Handle)
+            Return g.DpiX / 96.0F
+        End Using
     End Function
     '*********************************
     'FindWindowで親ウィンドウのハンドルを取得する
@@ -416,9 +418,9 @@ ByVal lpWindowName As String) As IntPtr
         Dim mp As Point = Cursor.Position
         Dim r As Rectangle
 
-        ' This is the working area of the display holding fm. For 0,0,1920,1040 the centre is
+        ' This is the working area of the display under the mouse. For 0,0,1920,1040 the centre is
         ' 960,520.
-        r = Screen.GetWorkingArea(fm)
+        r = Screen.GetWorkingArea(mp)
 
         Return r.Location + New Size(r.Width * 0.5, r.Height * 0.5)
     End Function

@@ -173,6 +173,17 @@ Public Class ScreenTests
         キー(c, Keys.Control Or Keys.Up)
         Assert.Equal(New Size(201, 149), c.PictureBox1.Size)
         Assert.Equal(201D, si.n_width.Value)
+        ' An arrow key in a box's text steps it once, and stops at the box's limits.
+        For Each 箱 In {si.n_width, si.n_height}
+            Dim 文字欄 = 箱.Controls.OfType(Of TextBox).First, 元 = 箱.Value
+            箱.Value = 箱.Maximum - 2
+            キー(文字欄, Keys.Up)
+            Assert.Equal(箱.Maximum - 1, 箱.Value)
+            キー(文字欄, Keys.Up)
+            キー(文字欄, Keys.Up)
+            Assert.Equal(箱.Maximum, 箱.Value)
+            箱.Value = 元
+        Next
 
         si.CheckBox横縦率固定.Checked = True
         si.ComboBox横縦率表記.SelectedItem = "2"
@@ -326,8 +337,7 @@ Public Class ScreenTests
         Assert.Equal(画面位置(v.PictureBox1), 画面位置(c.PictureBox1))
         キー(c, Keys.E)
         Assert.Equal(New Rectangle(画面位置(v.PictureBox1).Location + New Size(80, 60), New Size(520, 340)), 画面位置(c.PictureBox1))
-        ' Fails: 単色額縁排除 does not call サイズ表示, so the boxes keep 600×400 and the next edit
-        ' in them sets the frame back to that height.
+        ' The size boxes show the new size, so the next edit in them keeps it.
         Dim si = 開いた(Of FormSizeInput)()
         Assert.Equal({520D, 340D}, {si.n_width.Value, si.n_height.Value})
     End Sub
