@@ -262,8 +262,8 @@ Module ModuleFiles
             Dim xLen As Integer = 文字列x.Length
             Dim yLen As Integer = 文字列y.Length
             For i = 0 To Math.Min(xLen, yLen) - 1
-                Dim x As Char = CChar(文字列x.Chars(i))
-                Dim y As Char = CChar(文字列y.Chars(i))
+                Dim x As Char = 文字列x.Chars(i)
+                Dim y As Char = 文字列y.Chars(i)
 
                 ' Maps "." below every printable character, so "a.jpg" sorts before "a1.jpg" and
                 ' "a-b.jpg".

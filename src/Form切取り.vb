@@ -167,7 +167,7 @@ Public Class Form切取り
     End Sub
     Private Sub 表示初期化()
         PictureBox1.Image = Nothing
-        Opacity = 0.5
+        Opacity = 半透明度
         TopMost = True
     End Sub
 
@@ -634,7 +634,7 @@ Public Class Form切取り
             サイズ表示()
 
         End With
-        Opacity = 0.5
+        Opacity = 半透明度
     End Sub
     ''' <summary>
     ''' When no change is found within 検索距離 steps, the start point is returned, so that side is not

@@ -23,8 +23,8 @@ Public Class Form画像内座標取得
             Dim 書式 = ComboBox書式.Text
             ' Integer / Integer gives a Double, e.g. x=50 on a 200-pixel width is 0.25, then
             ' formatted with 書式. A zero width gives Infinity or NaN rather than an error.
-            Dim xpercent作成 = CStr((x / Form_画像表示.画像_width).ToString(書式))
-            Dim ypercent作成 = CStr((y / Form_画像表示.画像_height).ToString(書式))
+            Dim xpercent作成 = (x / Form_画像表示.画像_width).ToString(書式)
+            Dim ypercent作成 = (y / Form_画像表示.画像_height).ToString(書式)
             point文字列 = xpercent作成 + 区切文字列 + ypercent作成
         Else
             Dim xp作成 = CStr(x)

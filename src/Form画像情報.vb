@@ -25,8 +25,8 @@ Public Class Form画像情報
         TextBox縦pixel.Text = ex.height
         ' Both ratios are rounded to 4 places, e.g. 4000×3000 gives 1.3333 here and 0.75 below; a
         ' zero side gives Infinity or NaN instead of an exception.
-        TextBox横率.Text = Math.Round(CDbl(ex.width / CDbl(ex.height)), 4)
-        TextBox縦率.Text = Math.Round(CDbl(ex.height / CDbl(ex.width)), 4)
+        TextBox横率.Text = Math.Round(ex.width / ex.height, 4)
+        TextBox縦率.Text = Math.Round(ex.height / ex.width, 4)
         TextBox撮影日.Text = ex.撮影日
         TextBox経度.Text = ex.経度
         TextBox緯度.Text = ex.緯度

@@ -39,13 +39,13 @@ Module Module_Gif画像保存
             'dstからパレットを作る
             Dim bmd As BitmapData = bmp.LockBits(New Rectangle(0, 0, w, h), ImageLockMode.WriteOnly, PixelFormat.Format8bppIndexed)
             Dim ptr = bmd.Scan0
-            Dim sCanz如 As IntPtr
+            Dim コピー先頭 As IntPtr
             If bmd.Stride > 0 Then
-                sCanz如 = ptr
+                コピー先頭 = ptr
             Else
                 ' Bottom-up bitmaps have a negative stride, so the single block copy must start at
                 ' the lowest row's address.
-                sCanz如 = ptr + bmd.Stride * (h - 1)
+                コピー先頭 = ptr + bmd.Stride * (h - 1)
             End If
             Dim s As Integer = Math.Abs(bmd.Stride)
             ''Pixel配列を読み込む
@@ -71,7 +71,7 @@ Module Module_Gif画像保存
                 Next
 
             Next
-            Marshal.Copy(pixelArray, 0, sCanz如, h * s)
+            Marshal.Copy(pixelArray, 0, コピー先頭, h * s)
             bmp.UnlockBits(bmd)
 
             'パレットを設定する
