@@ -1,7 +1,7 @@
 Imports System.Runtime.ExceptionServices
 
 ''' <summary>
-''' The first-commit screens as the viewer opens them: crop, point picking, display settings and
+''' The screens as the viewer opens them: crop, point picking, display settings and
 ''' transfer destination, then the rules they rest on.
 ''' </summary>
 Public Class ScreenTests
@@ -80,7 +80,7 @@ Public Class ScreenTests
         Return 開いた(Of Form切取り)()
     End Function
 
-    ' ---- Issue 6: every first-commit screen opens and finds its combo items ----
+    ' ---- Every screen opens and finds its combo items ----
 
     <Fact>
     Public Sub 画面_各画面が開きコンボの項目を見つける()
@@ -153,7 +153,7 @@ Public Class ScreenTests
         確認()
     End Sub
 
-    ' ---- Issue 7: one test per job through the viewer ----
+    ' ---- The viewer's commands ----
 
     <Fact>
     Public Sub 切取り_前回の大きさで開き動かし大きさを変え内に収め正方形と額縁除去でコピーする()
